@@ -22,8 +22,8 @@ Public Class AutoCompleteForm
                 End If
 
                 TabControlForm.RichTextBoxes(TabControlForm.CurrentIndex).SelectedText = Selected_String
-                TabControlForm.RichTextBoxes(TabControlForm.CurrentIndex).SelectionStart = New_Start_Position
-                Me.Close()
+                TabControlForm.RichTextBoxes(TabControlForm.CurrentIndex).Select(New_Start_Position, 0)
+                TabControlForm.TurnOfAutoComplete()
             End If
         Catch ex As Exception
 

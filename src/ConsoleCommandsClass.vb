@@ -254,7 +254,7 @@ Public Class ConsoleCommandsClass
         Return NewData
     End Function
     Public Sub GetProgramSettings()
-        ReturnTextToConsole(FormatText("Program Settings", DefaultSettings.ReturnInformation))
+        ReturnTextToConsole(FormatText("Program Settings", TabControlForm.Settings.ReturnInformation))
     End Sub
     ''' <summary>
     ''' Each file name gets its own line. With no files the list is empty and FormatText shows its

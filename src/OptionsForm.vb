@@ -3,9 +3,10 @@ Imports System.Windows.Forms
 
 Public Class OptionsForm
     ''' <summary>
-    ''' Edits go to NewSettings, and TabControlForm.Settings is assigned only in the Save handler.
+    ''' Edits go to NewSettings, a copy of TabControlForm.Settings made on each load, and
+    ''' TabControlForm.Settings is assigned only in the Save handler.
     ''' </summary>
-    Dim NewSettings As ProgramSettingsClass = TabControlForm.Settings
+    Dim NewSettings As ProgramSettingsClass
 
     Private Sub SetButtonColor(ByRef AButton As Button, ByVal AColor As Color)
         ' The flat button keeps one colour on hover and press and has no visible border, so it
@@ -41,6 +42,7 @@ Public Class OptionsForm
     End Sub
 
     Private Sub OptionsForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        NewSettings = TabControlForm.Settings.Clone()
         'load font list
         Dim MyFonts As New InstalledFontCollection()
         Dim MyFontFamiles() As FontFamily = MyFonts.Families

@@ -128,6 +128,10 @@ Public Class ProgramSettingsClass
                             _VerticalSplit.ToString, Chr(13) + Chr(10))
     End Function
 
+    Public Function Clone() As ProgramSettingsClass
+        Return DirectCast(MemberwiseClone(), ProgramSettingsClass)
+    End Function
+
     Public Function ReturnInformation() As String
         ' Same values in the same order as ToString, but each one gets a label and ends with CRLF.
         Return String.Concat("ProgramSettings.Backcolor= ", _BackColor.Name, _

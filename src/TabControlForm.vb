@@ -31,9 +31,10 @@ Public Class TabControlForm
 
 #Region "Settings"
     ''' <summary>
-    ''' Reads ProgramSettings.txt from the working directory, one value per line: back color name,
-    ''' fore color name, word wrap, font family, font size, refresh-on-css, reload-on-click. A
-    ''' missing line or a bad value drops every setting back to the defaults.
+    ''' Reads ProgramSettings.txt from the working directory, one value per line: back color name
+    ''' (or hex ARGB), fore color name (or hex ARGB), word wrap, font family, font size,
+    ''' refresh-on-css, reload-on-click, save settings, vertical split. A missing line or a bad
+    ''' value drops every setting back to the defaults.
     ''' </summary>
     Private Sub LoadSettings()
         If File.Exists("ProgramSettings.txt") Then
@@ -46,15 +47,16 @@ Public Class TabControlForm
                 End While
                 StrRead.Close()
 
-                Settings.BackColor = Color.FromName(TextOflines(0))
-                Settings.ForeColor = Color.FromName(TextOflines(1))
+                Dim ToColor = Function(Name As String) If(Color.FromName(Name).IsKnownColor, Color.FromName(Name), Color.FromArgb(Convert.ToInt32(Name, 16)))
+                Settings.BackColor = ToColor(TextOflines(0))
+                Settings.ForeColor = ToColor(TextOflines(1))
                 Settings.WordWrap = CBool(TextOflines(2))
                 Settings.FontFamily = New FontFamily(TextOflines(3))
                 Settings.FontSize = CSng(TextOflines(4))
                 Settings.RefreshHTMLOnCssChange = CBool(TextOflines(5))
                 Settings.ReloadOnClick = CBool(TextOflines(6))
-
-                Settings.SaveSettings = CBool(TextOflines(5))
+                Settings.SaveSettings = CBool(TextOflines(7))
+                Settings.VerticalSplit = [Enum].Parse(GetType(Orientation), TextOflines(8))
             Catch ex As Exception
                 Settings = New ProgramSettingsClass()
             End Try
@@ -240,14 +242,14 @@ Public Class TabControlForm
 
     ''' <summary>
     ''' Must run after the HTML page's own NewPage, so that the page's template is built while the
-    ''' .html is still the last entry of Files. Expects a path containing a backslash, as dialog
-    ''' paths do. C:\site\index.html adds C:\site\indexstyle.css as the next tab.
+    ''' .html is still the last entry of Files. The folder is cut at the machine's own separator:
+    ''' C:\site\index.html adds C:\site\indexstyle.css, /site/index.html adds /site/indexstyle.css.
     ''' </summary>
     Private Sub SetupHTMLProject()
         If Path.GetExtension(Files(CurrentIndex)) = ".html" Then
             Dim Name As String = Path.GetFileNameWithoutExtension(Files(CurrentIndex))
-            Dim Directory As String = Files(CurrentIndex).Substring(0, Files(CurrentIndex).LastIndexOf("\"))
-            Dim CSSFile As String = Directory & "\" & Name & "style.css"
+            Dim Directory As String = Files(CurrentIndex).Substring(0, Files(CurrentIndex).LastIndexOf(Path.DirectorySeparatorChar))
+            Dim CSSFile As String = Directory & Path.DirectorySeparatorChar & Name & "style.css"
             Files.Add(CSSFile)
 
             NewPage(Files(Files.Count - 1), True)
@@ -272,11 +274,10 @@ Public Class TabControlForm
         SetupHTMLProject()
 
         IsLoading = False
-        ' Each box's Text is reassigned while CurrentIndex points at it, so any TextChanged it
-        ' raises saves that box to its own file.
+        ' Each box is saved to its own file while CurrentIndex points at it.
         For i = 0 To RichTextBoxes.Count - 1
             CurrentIndex = i
-            RichTextBoxes(i).Text = RichTextBoxes(i).Text & ""
+            TextBox_TextChanged(RichTextBoxes(i), EventArgs.Empty)
         Next
 
         CurrentIndex = FilesTabControl.TabPages.Count - 1
@@ -308,7 +309,7 @@ Public Class TabControlForm
         IsLoading = False
         For i = 0 To RichTextBoxes.Count - 1
             CurrentIndex = i
-            RichTextBoxes(i).Text = RichTextBoxes(i).Text & ""
+            TextBox_TextChanged(RichTextBoxes(i), EventArgs.Empty)
         Next
         CurrentIndex = FilesTabControl.TabPages.Count - 1
         FilesTabControl.SelectedIndex = CurrentIndex
@@ -441,8 +442,21 @@ Public Class TabControlForm
 
         End Try
     End Sub
+    ''' <summary>
+    ''' A "<" opens the list under the caret and keeps typing in the box. While the list is open each
+    ''' typed character is counted and the first tag starting with "<" and those characters is selected.
+    ''' </summary>
     Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-
+        If e.KeyChar = "<"c Then
+            TurnOfAutoComplete()
+            AutoCompleteOn = True
+            AutoCompleteForm.Show()
+            RichTextBoxes(CurrentIndex).Focus()
+        ElseIf AutoCompleteOn = True Then
+            AutoCompleteTypedCharList.Add(e.KeyChar)
+            AutoCompleteTypedTextLength += 1
+            AutoCompleteForm.TagListBox.SelectedIndex = AutoCompleteForm.TagListBox.FindString("<" & New String(AutoCompleteTypedCharList.ToArray()))
+        End If
     End Sub
 
     ''' <summary>
@@ -452,6 +466,8 @@ Public Class TabControlForm
     Private Sub TextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If AutoCompleteOn = True Then
             If e.KeyCode = Keys.Down Then
+                ' Selects the "<" and the typed text, so the chosen tag replaces them.
+                RichTextBoxes(CurrentIndex).Select(RichTextBoxes(CurrentIndex).SelectionStart - AutoCompleteTypedTextLength - 1, AutoCompleteTypedTextLength + 1)
                 AutoCompleteForm.Activate()
                 AutoCompleteForm.TagListBox.Focus()
                 SendKeys.Send("{DOWN}")
@@ -588,7 +604,7 @@ Public Class TabControlForm
                 If FilesTabControl.GetTabRect(i).Contains(e.Location) Then
                     If e.Button = Windows.Forms.MouseButtons.Middle Then
 
-                        If i > CurrentIndex Then
+                        If i < CurrentIndex Then
                             CurrentIndex -= 1
                         End If
 
