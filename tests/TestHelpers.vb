@@ -56,10 +56,16 @@ Friend Module TestHelpers
     End Function
 
     ''' <summary>
-    ''' Opens a modal dialog through Open and runs Act once it is shown; Act must close it.
+    ''' Opens a modal dialog through Open and runs Act once it has loaded; Act must close it. Load
+    ''' runs on every ShowDialog of the same instance.
     ''' </summary>
     Public Sub WhileModal(ByVal Dialog As Form, ByVal Open As Action, ByVal Act As Action)
-        AddHandler Dialog.Shown, Sub() Act()
+        Dim OnLoad As EventHandler = Nothing
+        OnLoad = Sub()
+                     RemoveHandler Dialog.Load, OnLoad
+                     Dialog.BeginInvoke(Act)
+                 End Sub
+        AddHandler Dialog.Load, OnLoad
         Open()
     End Sub
 End Module
