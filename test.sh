@@ -3,10 +3,10 @@
 # under Mono on the current DISPLAY, or on an Xvfb of its own when there is none.
 set -e
 cd "$(dirname "$0")"
-if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null || [ ! -d /usr/lib/mono/4.5/Facades ]; then
+Packages="mono-devel libmono-system-windows-forms4.0-cil libgdiplus xvfb xauth fonts-dejavu-core"
+if ! dpkg -s $Packages >/dev/null 2>&1; then
     apt-get update -qq
-    DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-devel libmono-system-windows-forms4.0-cil \
-        libgdiplus xvfb xauth fonts-dejavu-core >/dev/null
+    DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $Packages >/dev/null
 fi
 dotnet build tests -v q -nologo
 if [ -z "$DISPLAY" ]; then
