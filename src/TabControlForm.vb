@@ -443,8 +443,8 @@ Public Class TabControlForm
         End Try
     End Sub
     ''' <summary>
-    ''' A "<" opens the list under the caret and keeps typing in the box. While the list is open each
-    ''' typed character is counted and the first tag starting with "<" and those characters is selected.
+    ''' A "&lt;" opens the list under the caret and keeps typing in the box. While the list is open each
+    ''' typed character is counted and the first tag starting with "&lt;" and those characters is selected.
     ''' </summary>
     Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If e.KeyChar = "<"c Then
