@@ -528,9 +528,11 @@ Public Class TabControlForm
 
     ''' <summary>
     ''' Removes the same index from each parallel list and from the tab pages. The tab control is
-    ''' hidden when the last tab goes.
+    ''' hidden when the last tab goes. The focus leaves the page first: Mono keeps the selection on
+    ''' a removed page that holds the focus, and the tab strip's next paint then fails.
     ''' </summary>
     Private Sub CloseTab(ByVal Index As Integer)
+        FilesTabControl.Focus()
         Files.RemoveAt(Index)
         RichTextBoxes.RemoveAt(Index)
         WebBrowsers.RemoveAt(Index)
@@ -546,6 +548,7 @@ Public Class TabControlForm
 
         If result = System.Windows.Forms.DialogResult.Yes Then
             Try
+                FilesTabControl.Focus()
                 FilesTabControl.TabPages.Clear()
                 Files.Clear()
                 RichTextBoxes.Clear()
@@ -609,6 +612,7 @@ Public Class TabControlForm
                         End If
 
                         CloseTab(i)
+                        Exit For
                     End If
                 End If
             Next

@@ -81,14 +81,17 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Public Sub MiddleClickLeftOfCurrentKeepsEditsOnTheCurrentFile()
+    Public Sub MiddleClickLeftOfCurrentClosesOneTabAndKeepsEditsOnTheCurrentFile()
         Dim Main = StartProgram()
+        Main.NewDoc(Path.Combine(Directory.GetCurrentDirectory(), "index.html"))
         Main.OpenDoc(MakeFile("a.txt", "a"))
-        Dim B As String = MakeFile("b.txt", "b")
+        Dim B As String = MakeFile("b.html", "b")
         Main.OpenDoc(B)
-        Dim Tab As Rectangle = Main.FilesTabControl.GetTabRect(0)
-        Raise(Main.FilesTabControl, "OnMouseClick", New MouseEventArgs(MouseButtons.Middle, 1, Tab.X + 2, Tab.Y + 2, 0))
-        Main.RichTextBoxes(0).Text = "edited"
+        ' The right half of indexstyle.css, where b.html's tab slides once it has gone.
+        Dim Tab As Rectangle = Main.FilesTabControl.GetTabRect(1)
+        Raise(Main.FilesTabControl, "OnMouseClick", New MouseEventArgs(MouseButtons.Middle, 1, Tab.X + Tab.Width * 3 \ 4, Tab.Y + 2, 0))
+        Assert.Equal({"index.html", "a.txt", "b.html"}, Main.FilesTabControl.TabPages.Cast(Of TabPage).Select(Function(t) t.Text))
+        Main.RichTextBoxes(2).Text = "edited"
         Assert.Equal("edited", File.ReadAllText(B).Trim())
     End Sub
 
@@ -96,12 +99,45 @@ Public Class FileTests
     Public Sub CloseCurrentClosesTheSelectedTabAndHidesAnEmptyStrip()
         Dim Main = StartProgram()
         Main.OpenDoc(MakeFile("a.txt", "a"))
-        Main.OpenDoc(MakeFile("b.txt", "b"))
+        Dim B As String = MakeFile("b.txt", "b")
+        Main.OpenDoc(B)
+        Main.OpenDoc(MakeFile("c.txt", "c"))
         Main.FilesTabControl.SelectedIndex = 0
         Main.CloseCurrentToolStripMenuItem.PerformClick()
+        Assert.Equal({"b.txt", "c.txt"}, Main.FilesTabControl.TabPages.Cast(Of TabPage).Select(Function(t) t.Text))
+        ' Closing the last tab while its editor has the focus, then painting the form.
+        Main.FilesTabControl.SelectedIndex = 1
+        Assert.True(Main.RichTextBoxes(1).Focus())
+        Main.CloseCurrentToolStripMenuItem.PerformClick()
+        Application.DoEvents()
+        Main.Refresh()
+        Assert.False(Main.IsDisposed)
         Assert.Equal({"b.txt"}, Main.FilesTabControl.TabPages.Cast(Of TabPage).Select(Function(t) t.Text))
         Assert.Equal(1, Main.RichTextBoxes.Count)
+        Main.RichTextBoxes(0).Text = "edited"
+        Assert.Equal("edited", File.ReadAllText(B).Trim())
         Main.CloseCurrentToolStripMenuItem.PerformClick()
         Assert.False(Main.FilesTabControl.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub CloseAllAsksThenClosesEveryTabAndNewWorksAgain()
+        Dim Main = StartProgram()
+        Main.OpenDoc(MakeFile("a.txt", "a"))
+        Main.OpenDoc(MakeFile("b.txt", "b"))
+        Assert.True(Main.RichTextBoxes(1).Focus())
+        For Each Answer In {DialogResult.No, DialogResult.Yes}
+            ' Answers the question once the message box is up.
+            Main.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).First(Function(f) f.Text = "HTML Live View - Close All").DialogResult = Answer)
+            Main.CloseAllToolStripMenuItem.PerformClick()
+            Application.DoEvents()
+            Main.Refresh()
+            Assert.Equal(If(Answer = DialogResult.No, 2, 0), Main.FilesTabControl.TabCount)
+        Next
+        Assert.False(Main.IsDisposed)
+        Assert.False(Main.FilesTabControl.Visible)
+        Assert.Empty(Main.Files)
+        Main.NewDoc(MakeFile("c.txt", "c"))
+        Assert.Equal({"c.txt"}, Main.FilesTabControl.TabPages.Cast(Of TabPage).Select(Function(t) t.Text))
     End Sub
 End Class
