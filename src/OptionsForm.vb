@@ -32,11 +32,12 @@ Public Class OptionsForm
         ExampleLabel.BackColor = NewSettings.BackColor
         ExampleLabel.ForeColor = NewSettings.ForeColor
         Try
-            ' If this family cannot build a regular-style font, the family from
-            ' TabControlForm.Settings is used instead.
+            ' If this family cannot build a regular-style font, or the size is zero or less, the
+            ' family and size from TabControlForm.Settings are used instead.
             ExampleLabel.Font = New Font(NewSettings.FontFamily, NewSettings.FontSize)
         Catch ex As Exception
             NewSettings.FontFamily = TabControlForm.Settings.FontFamily
+            NewSettings.FontSize = TabControlForm.Settings.FontSize
             ExampleLabel.Font = New Font(NewSettings.FontFamily, NewSettings.FontSize)
         End Try
     End Sub

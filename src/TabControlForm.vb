@@ -527,7 +527,7 @@ Public Class TabControlForm
     End Sub
 
     ''' <summary>
-    ''' Removes the same index from each parallel list and from the tab pages. The tab control is
+    ''' Removes the same index from each parallel list and disposes its tab page. The tab control is
     ''' hidden when the last tab goes. The focus leaves the page first: Mono keeps the selection on
     ''' a removed page that holds the focus, and the tab strip's next paint then fails.
     ''' </summary>
@@ -536,8 +536,11 @@ Public Class TabControlForm
         Files.RemoveAt(Index)
         RichTextBoxes.RemoveAt(Index)
         WebBrowsers.RemoveAt(Index)
+        SplitContainers.RemoveAt(Index)
 
+        Dim Page As TabPage = FilesTabControl.TabPages(Index)
         FilesTabControl.TabPages.RemoveAt(Index)
+        Page.Dispose()
         If FilesTabControl.TabPages.Count = 0 Then
             FilesTabControl.Visible = False
         End If
@@ -549,10 +552,15 @@ Public Class TabControlForm
         If result = System.Windows.Forms.DialogResult.Yes Then
             Try
                 FilesTabControl.Focus()
+                Dim Pages As TabPage() = FilesTabControl.TabPages.Cast(Of TabPage).ToArray()
                 FilesTabControl.TabPages.Clear()
+                For Each Page In Pages
+                    Page.Dispose()
+                Next
                 Files.Clear()
                 RichTextBoxes.Clear()
                 WebBrowsers.Clear()
+                SplitContainers.Clear()
                 CurrentIndex = 0
                 FilesTabControl.Visible = False
             Catch ex As Exception
@@ -625,11 +633,11 @@ Public Class TabControlForm
 #Region "Context Menu"
     ''' <summary>
     ''' Reached through Ctrl+C on the hidden menu. It keeps setting the clipboard until reading it
-    ''' back gives the selection.
+    ''' back gives the selection. With nothing selected the clipboard is left as it is.
     ''' </summary>
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
         Dim copyText As String = RichTextBoxes(CurrentIndex).SelectedText
-        While Clipboard.GetText <> copyText
+        While copyText <> String.Empty AndAlso Clipboard.GetText <> copyText
             Clipboard.SetText(copyText)
         End While
     End Sub
@@ -642,9 +650,9 @@ Public Class TabControlForm
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
         ' Reached through Ctrl+X on the hidden menu. The text is put on the clipboard before the
-        ' selection is cleared.
+        ' selection is cleared. With nothing selected the clipboard is left as it is.
         Dim copyText As String = RichTextBoxes(CurrentIndex).SelectedText
-        While Clipboard.GetText <> copyText
+        While copyText <> String.Empty AndAlso Clipboard.GetText <> copyText
             Clipboard.SetText(copyText)
         End While
         RichTextBoxes(CurrentIndex).SelectedText = String.Empty

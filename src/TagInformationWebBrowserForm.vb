@@ -42,6 +42,6 @@ Public Class TagInformationWebBrowserForm
 
 
     Private Sub TagInformationWebBrowserForm_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        TagListForm.IsHelpOpen = True
+        TagListForm.IsHelpOpen = False
     End Sub
 End Class

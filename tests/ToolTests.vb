@@ -40,6 +40,19 @@ Public Class ToolTests
                        Options.CancelChangesButton.PerformClick()
                    End Sub)
         Assert.False(Main.Settings.WordWrap)
+
+        ' A size of zero falls back to the program's size instead of failing.
+        Dim Shown As Single = 0
+        WhileModal(Options, Sub() Main.OptionsToolStripMenuItem.PerformClick(),
+                   Sub()
+                       Try
+                           Options.FontSizeComboBox.Text = "0"
+                           Shown = Options.ExampleLabel.Font.Size
+                       Finally
+                           Options.CancelChangesButton.PerformClick()
+                       End Try
+                   End Sub)
+        Assert.Equal(16.0F, Shown)
     End Sub
 
     <Fact>
@@ -138,7 +151,10 @@ Public Class ToolTests
         Main.TagListToolStripMenuItem.PerformClick()
         Forms.TagListForm.TagListBox.SelectedItem = "<h1> </h1>"
         Forms.TagListForm.TagInformationToolStripMenuItem.PerformClick()
-        Assert.Contains("Tag Information - <h1> </h1>", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Text))
+        Dim Information = Application.OpenForms.Cast(Of Form).First(Function(f) f.Text = "Tag Information - <h1> </h1>")
+        Forms.TagListForm.IsHelpOpen = True
+        Information.Close()
+        Assert.False(Forms.TagListForm.IsHelpOpen)
     End Sub
 
     <Fact>
@@ -169,6 +185,10 @@ Public Class ToolTests
         Box.Select(0, 0)
         Main.PasteToolStripMenuItem.PerformClick()
         Assert.Equal("worldhello", File.ReadAllText(A).Trim())
+        ' With nothing selected, copy and cut leave the clipboard as it is.
+        Main.CopyToolStripMenuItem.PerformClick()
+        Main.CutToolStripMenuItem.PerformClick()
+        Assert.Equal(" world", Clipboard.GetText())
     End Sub
 
     <Fact>
