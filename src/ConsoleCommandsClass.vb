@@ -6,15 +6,15 @@ Public Class ConsoleCommandsClass
     Dim OldSettings As ProgramSettingsClass = TabControlForm.Settings
     Dim DefaultSettings As New ProgramSettingsClass
     ''' <summary>
-    ''' Keeps only KnownColor values above 27. That drops Transparent and the system colours that
-    ''' come before it in the enum.
+    ''' Keeps only KnownColor values after Transparent. That drops Transparent and the system
+    ''' colours that come before it in the enum.
     ''' </summary>
     Private Function GetColors() As List(Of String)
         Dim ColorList As New List(Of String)
         Dim Names As String() = [Enum].GetNames(GetType(KnownColor))
         For Each name In Names
             Dim color As KnownColor = DirectCast([Enum].Parse(GetType(KnownColor), name), KnownColor)
-            If CInt(color) > 27 Then
+            If color > KnownColor.Transparent Then
                 ColorList.Add(name)
             End If
         Next
