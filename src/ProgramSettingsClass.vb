@@ -117,15 +117,15 @@ Public Class ProgramSettingsClass
         ' nine-value order and the CRLF after every value, including the last. Colours without a
         ' known name come out as hex ARGB, and FontSize follows the current culture, so 12.5 may
         ' print as "12,5".
-        Return String.Concat(_BackColor.Name, Chr(13) + Chr(10), _
-                            _ForeColor.Name, Chr(13) + Chr(10), _
-                            _WordWrap.ToString(), Chr(13) + Chr(10), _
-                            _FontFamily.Name, Chr(13) + Chr(10), _
-                            _FontSize.ToString, Chr(13) + Chr(10), _
-                            _RefreshHTMLOnCssChange.ToString(), Chr(13) + Chr(10), _
-                            _ReloadOnClick.ToString(), Chr(13) + Chr(10), _
-                            _SaveSettings.ToString(), Chr(13) + Chr(10), _
-                            _VerticalSplit.ToString, Chr(13) + Chr(10))
+        Return String.Concat(_BackColor.Name, vbCrLf, _
+                            _ForeColor.Name, vbCrLf, _
+                            _WordWrap.ToString(), vbCrLf, _
+                            _FontFamily.Name, vbCrLf, _
+                            _FontSize.ToString, vbCrLf, _
+                            _RefreshHTMLOnCssChange.ToString(), vbCrLf, _
+                            _ReloadOnClick.ToString(), vbCrLf, _
+                            _SaveSettings.ToString(), vbCrLf, _
+                            _VerticalSplit.ToString, vbCrLf)
     End Function
 
     Public Function Clone() As ProgramSettingsClass
@@ -135,14 +135,14 @@ Public Class ProgramSettingsClass
     Public Function ReturnInformation() As String
         ' Same values in the same order as ToString, but each one gets a label and ends with CRLF.
         Return String.Concat("ProgramSettings.Backcolor= ", _BackColor.Name, _
-                             Chr(13) + Chr(10) + "ProgramSettings.ForeColor= ", _ForeColor.Name, _
-                             Chr(13) + Chr(10) + "ProgramSettings.WordWrap= ", _WordWrap.ToString(), _
-                             Chr(13) + Chr(10) + "ProgramSettings.FontFamily= ", _FontFamily.Name, _
-                             Chr(13) + Chr(10) + "ProgramSettings.FontSize= ", _FontSize.ToString, _
-                             Chr(13) + Chr(10) + "ProgramSettings.RefreshHTMLOnCssChange= ", _RefreshHTMLOnCssChange.ToString(), _
-                             Chr(13) + Chr(10) + "ProgramSettings.ReloadOnClick= ", _ReloadOnClick.ToString(), _
-                             Chr(13) + Chr(10) + "ProgramSettings.SaveSettings= ", _SaveSettings.ToString(), _
-                             Chr(13) + Chr(10) + "ProgramSettings.VerticalSplit= ", _VerticalSplit.ToString, Chr(13) + Chr(10))
+                             vbCrLf + "ProgramSettings.ForeColor= ", _ForeColor.Name, _
+                             vbCrLf + "ProgramSettings.WordWrap= ", _WordWrap.ToString(), _
+                             vbCrLf + "ProgramSettings.FontFamily= ", _FontFamily.Name, _
+                             vbCrLf + "ProgramSettings.FontSize= ", _FontSize.ToString, _
+                             vbCrLf + "ProgramSettings.RefreshHTMLOnCssChange= ", _RefreshHTMLOnCssChange.ToString(), _
+                             vbCrLf + "ProgramSettings.ReloadOnClick= ", _ReloadOnClick.ToString(), _
+                             vbCrLf + "ProgramSettings.SaveSettings= ", _SaveSettings.ToString(), _
+                             vbCrLf + "ProgramSettings.VerticalSplit= ", _VerticalSplit.ToString, vbCrLf)
     End Function
 
 End Class
