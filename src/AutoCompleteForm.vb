@@ -23,7 +23,7 @@ Public Class AutoCompleteForm
 
                 TabControlForm.RichTextBoxes(TabControlForm.CurrentIndex).SelectedText = Selected_String
                 TabControlForm.RichTextBoxes(TabControlForm.CurrentIndex).Select(New_Start_Position, 0)
-                TabControlForm.TurnOfAutoComplete()
+                TabControlForm.TurnOffAutoComplete()
             End If
         Catch ex As Exception
 

@@ -432,7 +432,7 @@ Public Class TabControlForm
     ''' <summary>
     ''' Being Shared, this acts on the form's default instance.
     ''' </summary>
-    Public Shared Sub TurnOfAutoComplete()
+    Public Shared Sub TurnOffAutoComplete()
         TabControlForm.AutoCompleteOn = False
         TabControlForm.AutoCompleteTypedTextLength = 0
         TabControlForm.AutoCompleteTypedCharList.Clear()
@@ -448,7 +448,7 @@ Public Class TabControlForm
     ''' </summary>
     Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If e.KeyChar = "<"c Then
-            TurnOfAutoComplete()
+            TurnOffAutoComplete()
             AutoCompleteOn = True
             AutoCompleteForm.Show()
             RichTextBoxes(CurrentIndex).Focus()
@@ -473,7 +473,7 @@ Public Class TabControlForm
                 SendKeys.Send("{DOWN}")
                 e.Handled = True
             ElseIf e.KeyCode = Keys.Back Then
-                TurnOfAutoComplete()
+                TurnOffAutoComplete()
             End If
         End If
     End Sub
@@ -487,7 +487,7 @@ Public Class TabControlForm
         CurrentIndex = FilesTabControl.SelectedIndex
 
 
-        TurnOfAutoComplete()
+        TurnOffAutoComplete()
 
         Try
             ' If the browser has no document, the exception is swallowed and the previous title
