@@ -12,10 +12,9 @@ Public Class TagInformationWebBrowserForm
         Me.Text = "Tag Information - " & Tag
 
         Dim TagUrl As String
-        Dim TempTag As String = Tag
         ' Drops the outer angle brackets. A paired entry still contains the "<" of its closing
         ' tag, so only its first half is kept: "<a> </a>" gives "<a> ".
-        TempTag = TempTag.Substring(1, TempTag.Length - 2)
+        Dim TempTag As String = Tag.Substring(1, Tag.Length - 2)
 
 
         If TempTag.Contains("<") Then

@@ -53,16 +53,14 @@ Public Class TagListForm
             If TagListBox.SelectedIndex <> -1 Then
                 Dim strTag As String = TagListBox.SelectedItem.ToString
                 Dim Length As Integer = strTag.Length
-                Dim selStart As Integer
-                Dim TempTag As String = strTag
 
                 ' This must be read before the insert below, which replaces the selection and
                 ' moves the caret past the new text.
-                selStart = TabControlForm.RichTextBoxes(TabControlForm.CurrentIndex).SelectionStart
+                Dim selStart As Integer = TabControlForm.RichTextBoxes(TabControlForm.CurrentIndex).SelectionStart
 
                 ' Once the outer brackets are dropped, a paired entry still contains the "<" of
                 ' its closing tag. A self-closing entry does not.
-                TempTag = strTag.Substring(1, strTag.Length - 2)
+                Dim TempTag As String = strTag.Substring(1, strTag.Length - 2)
 
                 Dim desiredPosition As Integer
                 If TempTag.Contains("<") Then
