@@ -341,11 +341,9 @@ Public Class TabControlForm
     Private Sub Files_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles FilesTabControl.DragDrop, Me.DragDrop
         If (e.Data.GetDataPresent(DataFormats.FileDrop)) Then
 
-            Dim file_list() As String = {}
+            Dim FileList() As String = e.Data.GetData(DataFormats.FileDrop)
 
-            file_list = e.Data.GetData(DataFormats.FileDrop)
-
-            For Each Instance In file_list
+            For Each Instance In FileList
 
                 ' This extension test ignores case, while NewPage and SaveText compare the
                 ' lower-case extension exactly.
