@@ -46,10 +46,10 @@ Public Class OptionsForm
         NewSettings = TabControlForm.Settings.Clone()
         'load font list
         Dim MyFonts As New InstalledFontCollection()
-        Dim MyFontFamiles() As FontFamily = MyFonts.Families
+        Dim MyFontFamilies() As FontFamily = MyFonts.Families
         Dim MyFontFamily As FontFamily
 
-        For Each MyFontFamily In MyFontFamiles
+        For Each MyFontFamily In MyFontFamilies
             FontFamilyComboBox.Items.Add(MyFontFamily.Name)
         Next
 
@@ -140,7 +140,7 @@ Public Class OptionsForm
         NewSettings.SaveSettings = SaveSettingsCheckBox.Checked
     End Sub
 
-    Private Sub ReloadClickCheckBox_CheckChanged(sender As System.Object, e As System.EventArgs) Handles ReloadClickCheckBox.CheckedChanged
+    Private Sub ReloadClickCheckBox_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles ReloadClickCheckBox.CheckedChanged
         NewSettings.ReloadOnClick = ReloadClickCheckBox.Checked
     End Sub
 
