@@ -1,6 +1,6 @@
 Public Class TagListForm
     Private TagDescriptionList As New List(Of String)
-    Public IsHelpOpen As Boolean = False
+    Public Shared IsHelpOpen As Boolean = False
 
     ''' <summary>
     ''' The first thirteen descriptions follow TagListBox order, one per entry from "&lt;!-- --&gt;"

@@ -152,9 +152,13 @@ Public Class ToolTests
         Forms.TagListForm.TagListBox.SelectedItem = "<h1> </h1>"
         Forms.TagListForm.TagInformationToolStripMenuItem.PerformClick()
         Dim Information = Application.OpenForms.Cast(Of Form).First(Function(f) f.Text = "Tag Information - <h1> </h1>")
-        Forms.TagListForm.IsHelpOpen = True
+        TagListForm.IsHelpOpen = True
+        ' As on File > Exit, the list is gone before the window closes: no new list is made for
+        ' the flag, since under Mono that needs the disposed main form and the exit fails.
+        Forms.TagListForm.Close()
         Information.Close()
-        Assert.False(Forms.TagListForm.IsHelpOpen)
+        Assert.False(TagListForm.IsHelpOpen)
+        Assert.True(Forms.m_TagListForm.IsDisposed)
     End Sub
 
     <Fact>
