@@ -527,7 +527,8 @@ Public Class TabControlForm
     ''' <summary>
     ''' Removes the same index from each parallel list and disposes its tab page. The tab control is
     ''' hidden when the last tab goes. The focus leaves the page first: Mono keeps the selection on
-    ''' a removed page that holds the focus, and the tab strip's next paint then fails.
+    ''' a removed page that holds the focus, and the tab strip's next paint then fails. When the
+    ''' removed page was selected and another takes its index, Mono leaves that page hidden.
     ''' </summary>
     Private Sub CloseTab(ByVal Index As Integer)
         FilesTabControl.Focus()
@@ -541,6 +542,8 @@ Public Class TabControlForm
         Page.Dispose()
         If FilesTabControl.TabPages.Count = 0 Then
             FilesTabControl.Visible = False
+        Else
+            FilesTabControl.SelectedTab.Show()
         End If
     End Sub
 

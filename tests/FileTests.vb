@@ -105,6 +105,7 @@ Public Class FileTests
         Main.FilesTabControl.SelectedIndex = 0
         Main.CloseCurrentToolStripMenuItem.PerformClick()
         Assert.Equal({"b.txt", "c.txt"}, Main.FilesTabControl.TabPages.Cast(Of TabPage).Select(Function(t) t.Text))
+        Assert.True(Main.FilesTabControl.SelectedTab.Visible)
         ' Closing the last tab while its editor has the focus, then painting the form.
         Main.FilesTabControl.SelectedIndex = 1
         Assert.True(Main.RichTextBoxes(1).Focus())
