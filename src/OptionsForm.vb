@@ -44,7 +44,8 @@ Public Class OptionsForm
 
     Private Sub OptionsForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         NewSettings = TabControlForm.Settings.Clone()
-        'load font list
+        'load font list, emptied first as Load runs on every opening
+        FontFamilyComboBox.Items.Clear()
         Dim MyFonts As New InstalledFontCollection()
         Dim MyFontFamilies() As FontFamily = MyFonts.Families
         Dim MyFontFamily As FontFamily
@@ -67,10 +68,8 @@ Public Class OptionsForm
         RefreshHTMlCheckBox.Checked = NewSettings.RefreshHTMLOnCssChange
         ReloadClickCheckBox.Checked = NewSettings.ReloadOnClick
         SaveSettingsCheckBox.Checked = NewSettings.SaveSettings
-        ' Any other orientation leaves the box at its designer default, unchecked.
-        If NewSettings.VerticalSplit = Orientation.Vertical Then
-            VerticalSplitCheckBox.Checked = True
-        End If
+        ' Load runs on every opening, so the box is set either way, not left from a cancelled one.
+        VerticalSplitCheckBox.Checked = (NewSettings.VerticalSplit = Orientation.Vertical)
 
         RefreshExampleLabel()
     End Sub

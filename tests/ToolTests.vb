@@ -22,6 +22,7 @@ Public Class ToolTests
         Dim Main = StartProgram()
         Main.OpenDoc(MakeFile("a.txt", "a"))
         Main.OpenDoc(MakeFile("b.txt", "b"))
+        Main.Settings.VerticalSplit = Orientation.Horizontal
         Dim Options = Forms.OptionsForm
         WhileModal(Options, Sub() Main.OptionsToolStripMenuItem.PerformClick(),
                    Sub()
@@ -33,25 +34,34 @@ Public Class ToolTests
             Assert.False(Box.WordWrap)
             Assert.Equal(16.0F, Box.Font.Size)
         Next
+        Dim Families As Integer = Options.FontFamilyComboBox.Items.Count
 
         WhileModal(Options, Sub() Main.OptionsToolStripMenuItem.PerformClick(),
                    Sub()
                        Options.WordWrapCheckBox.Checked = True
+                       Options.VerticalSplitCheckBox.Checked = True
                        Options.CancelChangesButton.PerformClick()
                    End Sub)
         Assert.False(Main.Settings.WordWrap)
 
-        ' A size of zero falls back to the program's size instead of failing.
+        ' The next opening shows the horizontal split and lists each family once. A size of zero
+        ' falls back to the program's size instead of failing.
+        Dim Ticked As Boolean = True
+        Dim Listed As Integer = 0
         Dim Shown As Single = 0
         WhileModal(Options, Sub() Main.OptionsToolStripMenuItem.PerformClick(),
                    Sub()
                        Try
+                           Ticked = Options.VerticalSplitCheckBox.Checked
+                           Listed = Options.FontFamilyComboBox.Items.Count
                            Options.FontSizeComboBox.Text = "0"
                            Shown = Options.ExampleLabel.Font.Size
                        Finally
                            Options.CancelChangesButton.PerformClick()
                        End Try
                    End Sub)
+        Assert.False(Ticked)
+        Assert.Equal(Families, Listed)
         Assert.Equal(16.0F, Shown)
     End Sub
 
